@@ -24,13 +24,7 @@ Public Class frmMain
         For Each item In {文字大LToolStripMenuItem, 文字中MToolStripMenuItem, 文字小SToolStripMenuItem}
             If item IsNot sender Then item.Checked = False
         Next
-        If sender Is 文字大LToolStripMenuItem Then
-            TextBoxCw.Font = New System.Drawing.Font(TextBoxCw.Font.FontFamily, 16.0!)
-        ElseIf sender Is 文字中MToolStripMenuItem Then
-            TextBoxCw.Font = New System.Drawing.Font(TextBoxCw.Font.FontFamily, 12.0!)
-        Else
-            TextBoxCw.Font = New System.Drawing.Font(TextBoxCw.Font.FontFamily, 9.0!)
-        End If
+        TextBoxCw.Font = New System.Drawing.Font(TextBoxCw.Font.FontFamily, If(sender Is 文字大LToolStripMenuItem, 16.0!, If(sender Is 文字中MToolStripMenuItem, 12.0!, 9.0!)))
     End Sub
 
     Private Sub オプションOToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles オプションOToolStripMenuItem.Click

@@ -50,6 +50,7 @@ Public Class SettingsTests
             Assert.True(forms.DialogCoderFunction.CheckBoxPrevCheck.Checked)
         Finally
             forms.frmMain = Nothing
+            System.IO.File.Delete(StrIniPath)
         End Try
     End Sub
 
