@@ -24,7 +24,7 @@ Partial Module ModuleTon2Coder
             Select Case s
                 ' Each Case covers ASCII upper and lower case, full-width Latin and the kana that
                 ' share the code. Small kana take the same code as their normal size.
-                Case "A", "a", "Ａ", "ａ", "い", "ぃ", "イ", "ィ", "ｲ" : StatusText = StatusText + "./+"
+                Case "A", "a", "Ａ", "ａ", "い", "ぃ", "イ", "ィ", "ｲ", "ｨ" : StatusText = StatusText + "./+"
                 Case "B", "b", "Ｂ", "ｂ", "は", "ハ", "ﾊ" : StatusText = StatusText + "/...+"
                 Case "C", "c", "Ｃ", "ｃ", "に", "ニ", "ﾆ" : StatusText = StatusText + "/./.+"
                 Case "D", "d", "Ｄ", "ｄ", "ほ", "ホ", "ﾎ" : StatusText = StatusText + "/..+"
@@ -38,7 +38,7 @@ Partial Module ModuleTon2Coder
                 Case "J", "j", "Ｊ", "ｊ", "を", "ヲ", "ｦ" : StatusText = StatusText + ".///+"
                 Case "K", "k", "Ｋ", "ｋ", "わ", "ワ", "ﾜ" : StatusText = StatusText + "/./+"
                 Case "L", "l", "Ｌ", "ｌ", "か", "カ" : StatusText = StatusText + "./..+"
-                Case "M", "m", "Ｍ", "ｍ", "よ", "ょ", "ヨ", "ﾖ", "ｮ" : StatusText = StatusText + "//+"
+                Case "M", "m", "Ｍ", "ｍ", "よ", "ょ", "ヨ", "ョ", "ﾖ", "ｮ" : StatusText = StatusText + "//+"
                 Case "N", "n", "Ｎ", "ｎ", "た", "タ" : StatusText = StatusText + "/.+"
                 Case "O", "o", "Ｏ", "ｏ", "れ", "レ", "ﾚ" : StatusText = StatusText + "///+"
                 Case "P", "p", "Ｐ", "ｐ", "つ", "っ", "ツ", "ッ" : StatusText = StatusText + ".//.+"
@@ -46,9 +46,9 @@ Partial Module ModuleTon2Coder
                 Case "R", "r", "Ｒ", "ｒ", "な", "ナ", "ﾅ" : StatusText = StatusText + "./.+"
                 Case "S", "s", "Ｓ", "ｓ", "ら", "ラ", "ﾗ" : StatusText = StatusText + "...+"
                 Case "T", "t", "Ｔ", "ｔ", "む", "ム", "ﾑ" : StatusText = StatusText + "/+"
-                Case "U", "u", "Ｕ", "ｕ", "う", "ぅ", "ウ", "ｳ" : StatusText = StatusText + "../+"
+                Case "U", "u", "Ｕ", "ｕ", "う", "ぅ", "ウ", "ゥ", "ｳ", "ｩ" : StatusText = StatusText + "../+"
                 Case "V", "v", "Ｖ", "ｖ", "く", "ク" : StatusText = StatusText + ".../+"
-                Case "W", "w", "Ｗ", "ｗ", "や", "ゃ", "ヤ", "ﾔ" : StatusText = StatusText + ".//+"
+                Case "W", "w", "Ｗ", "ｗ", "や", "ゃ", "ヤ", "ャ", "ﾔ", "ｬ" : StatusText = StatusText + ".//+"
                 Case "X", "x", "Ｘ", "ｘ", "ま", "マ", "ﾏ" : StatusText = StatusText + "/../+"
                 Case "Y", "y", "Ｙ", "ｙ", "け", "ケ", "ｹ" : StatusText = StatusText + "/.//+"
                 Case "Z", "z", "Ｚ", "ｚ", "ふ", "フ" : StatusText = StatusText + "//..+"
@@ -87,9 +87,9 @@ Partial Module ModuleTon2Coder
                                 Case Else : StatusText = StatusText + PlLetterToDotDashMakeTeiseifugou(StrCoderOptionTeiseifugou, False)
                             End Select
                 Case "@" : StatusText = StatusText + ".//./.+"
-                Case "あ", "ぁ", "ア", "ァ", "ｱ" : StatusText = StatusText + "//.//+"
-                Case "え", "ぇ", "エ", "ェ", "ｴ" : StatusText = StatusText + "/.///+"
-                Case "お", "ぉ", "オ", "ォ", "ｵ" : StatusText = StatusText + "./...+"
+                Case "あ", "ぁ", "ア", "ァ", "ｱ", "ｧ" : StatusText = StatusText + "//.//+"
+                Case "え", "ぇ", "エ", "ェ", "ｴ", "ｪ" : StatusText = StatusText + "/.///+"
+                Case "お", "ぉ", "オ", "ォ", "ｵ", "ｫ" : StatusText = StatusText + "./...+"
                 Case "き", "キ" : StatusText = StatusText + "/./..+"
                 Case "こ", "コ" : StatusText = StatusText + "////+"
                 Case "さ", "サ" : StatusText = StatusText + "/././+"
@@ -259,7 +259,7 @@ Partial Module ModuleTon2Coder
                 Case "ぱ", "パ", "ﾊ" : If s = "ﾊ" Then
                         s = Mid(str, i + 1, 1)
                         StatusText = StatusText + "/...+"
-                        If s = "ﾞ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
+                        If s = "ﾟ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
                     Else
                         ' A semi-voiced kana is sent as its plain kana followed by the
                         ' semi-voiced-mark code "..//.+".
@@ -268,40 +268,43 @@ Partial Module ModuleTon2Coder
                 Case "ぴ", "ピ", "ﾋ" : If s = "ﾋ" Then
                         s = Mid(str, i + 1, 1)
                         StatusText = StatusText + "//../+"
-                        If s = "ﾞ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
+                        If s = "ﾟ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
                     Else
                         StatusText = StatusText + "//../+..//.+"
                     End If
                 Case "ぷ", "プ", "ﾌ" : If s = "ﾌ" Then
                         s = Mid(str, i + 1, 1)
                         StatusText = StatusText + "//..+"
-                        If s = "ﾞ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
+                        If s = "ﾟ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
                     Else
                         StatusText = StatusText + "//..+..//.+"
                     End If
                 Case "ぺ", "ペ", "ﾍ" : If s = "ﾍ" Then
                         s = Mid(str, i + 1, 1)
                         StatusText = StatusText + ".+"
-                        If s = "ﾞ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
+                        If s = "ﾟ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
                     Else
                         StatusText = StatusText + ".+..//.+"
                     End If
                 Case "ぽ", "ポ", "ﾎ" : If s = "ﾎ" Then
                         s = Mid(str, i + 1, 1)
                         StatusText = StatusText + "/..+"
-                        If s = "ﾞ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
+                        If s = "ﾟ" Then : StatusText = StatusText + "..//.+" : i = i + 1 : End If
                     Else
                         StatusText = StatusText + "/..+..//.+"
                     End If
+                ' A half-width kana is followed by ﾟ for its semi-voiced mark, sent as the
+                ' semi-voiced-mark code, so "ﾊﾟ" gives the same "/...+..//.+" as full-width "パ".
+                Case "ﾟ" : StatusText = StatusText + "..//.+"
                 ' A full- or half-width space becomes a bare space with no "+", marking a word gap
                 ' rather than a character.
                 Case " ", "　" : StatusText = StatusText + " "
-                Case "「" : StatusText = StatusText + "/..///+"
                 Case "。" : StatusText = StatusText + ".../.+"
-                ' Prosigns are written as four-character bracketed tokens such as "[BK]". i = i +
-                ' 3 plus the loop's own step moves past the whole token. If nothing matches, "["
-                ' sends nothing and the characters after it are converted one by one.
-                Case "[" : s = Mid(str, i, 4)
+                ' Prosigns are written as bracketed tokens such as "[BK]" or "「ホレ」". i = i + 3
+                ' (4 for "[HEE]") plus the loop's own step moves past the whole token. If nothing
+                ' matches, "[" sends nothing, "「" sends its own code, and the characters after it
+                ' are converted one by one.
+                Case "[", "「" : s = Mid(str, i, 4)
                     Select Case s
                         Case "「ほれ」", "「ホレ」", "[ﾎﾚ]" : StatusText = StatusText + "/..///+" : i = i + 3
                         Case "「らた」", "「ラタ」", "[ﾗﾀ]" : StatusText = StatusText + ".../.+" : i = i + 3
@@ -309,7 +312,8 @@ Partial Module ModuleTon2Coder
                         Case "[BK]" : StatusText = StatusText + "/..././+" : i = i + 3
                         Case "[KN]" : StatusText = StatusText + "/.//.+" : i = i + 3
                         Case "[AS]" : StatusText = StatusText + "./...+" : i = i + 3
-                        Case "[HEE]" : StatusText = StatusText + ".... . .+" : i = i + 4
+                        Case "[HEE" : If Mid(str, i + 4, 1) = "]" Then StatusText = StatusText + ".... . .+" : i = i + 4
+                        Case Else : If Left(s, 1) = "「" Then StatusText = StatusText + "/..///+"
                     End Select
                 ' る shares the code of the international "(".
                 Case "る", "ル", "ﾙ" : StatusText = StatusText + "/.//.+"

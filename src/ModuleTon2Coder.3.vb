@@ -10,10 +10,10 @@ Partial Module ModuleTon2Coder
         Dim ch, str2 As String
         Dim ichiji As Integer
 
-        ' LastStatusText is module state, so it is cleared for each call. IsInitialized is not
-        ' reset here, so a run opened by "[" in an earlier call and never closed stays open for
-        ' this one.
+        ' LastStatusText and IsInitialized are module state, so both are cleared for each call,
+        ' and a run opened by "[" in an earlier call and never closed does not stay open for this one.
         LastStatusText = ""
+        IsInitialized = False
         num = Len(str)
         ' Mid is 1-based, so i runs from 1 to Len(str). An empty str skips the loop and returns
         ' "".
@@ -22,7 +22,7 @@ Partial Module ModuleTon2Coder
             Select Case ch
                 ' Full-width and half-width letters, upper and lower case, and small kana share
                 ' the code of their base character.
-                Case "A", "a", "Ａ", "ａ", "い", "ぃ", "イ", "ィ", "ｲ"
+                Case "A", "a", "Ａ", "ａ", "い", "ぃ", "イ", "ィ", "ｲ", "ｨ"
                     LastStatusText += "./+"
                 Case "B", "b", "Ｂ", "ｂ", "は", "ハ", "ﾊ"
                     LastStatusText += "/...+"
@@ -48,7 +48,7 @@ Partial Module ModuleTon2Coder
                     LastStatusText += "/./+"
                 Case "L", "l", "Ｌ", "ｌ", "か", "カ"
                     LastStatusText += "./..+"
-                Case "M", "m", "Ｍ", "ｍ", "よ", "ょ", "ヨ", "ﾖ", "ｮ"
+                Case "M", "m", "Ｍ", "ｍ", "よ", "ょ", "ヨ", "ョ", "ﾖ", "ｮ"
                     LastStatusText += "//+"
                 Case "N", "n", "Ｎ", "ｎ", "た", "タ"
                     LastStatusText += "/.+"
@@ -64,11 +64,11 @@ Partial Module ModuleTon2Coder
                     LastStatusText += "...+"
                 Case "T", "t", "Ｔ", "ｔ", "む", "ム", "ﾑ"
                     LastStatusText += "/+"
-                Case "U", "u", "Ｕ", "ｕ", "う", "ぅ", "ウ", "ｳ"
+                Case "U", "u", "Ｕ", "ｕ", "う", "ぅ", "ウ", "ゥ", "ｳ", "ｩ"
                     LastStatusText += "../+"
                 Case "V", "v", "Ｖ", "ｖ", "く", "ク"
                     LastStatusText += ".../+"
-                Case "W", "w", "Ｗ", "ｗ", "や", "ゃ", "ヤ", "ﾔ"
+                Case "W", "w", "Ｗ", "ｗ", "や", "ゃ", "ヤ", "ャ", "ﾔ", "ｬ"
                     LastStatusText += ".//+"
                 Case "X", "x", "Ｘ", "ｘ", "ま", "マ", "ﾏ"
                     LastStatusText += "/../+"
@@ -144,11 +144,11 @@ Partial Module ModuleTon2Coder
                     LastStatusText += "........+" '訂正符号
                 Case "@"
                     LastStatusText += ".//./.+" '記号
-                Case "あ", "ぁ", "ア", "ァ", "ｱ"
+                Case "あ", "ぁ", "ア", "ァ", "ｱ", "ｧ"
                     LastStatusText += "//.//+"
-                Case "え", "ぇ", "エ", "ェ", "ｴ"
+                Case "え", "ぇ", "エ", "ェ", "ｴ", "ｪ"
                     LastStatusText += "/.///+"
-                Case "お", "ぉ", "オ", "ォ", "ｵ"
+                Case "お", "ぉ", "オ", "ォ", "ｵ", "ｫ"
                     LastStatusText += "./...+"
                 Case "き", "キ"
                     LastStatusText += "/./..+"
@@ -419,7 +419,7 @@ Partial Module ModuleTon2Coder
                     If ch = "ﾊ" Then
                         str2 = Mid(str, i + 1, 1)
                         LastStatusText += "/...+"
-                        If str2 = "ﾞ" Then
+                        If str2 = "ﾟ" Then
                             LastStatusText += "..//.+"
                             i += 1
                         End If
@@ -430,7 +430,7 @@ Partial Module ModuleTon2Coder
                     If ch = "ﾋ" Then
                         str2 = Mid(str, i + 1, 1)
                         LastStatusText += "//../+"
-                        If str2 = "ﾞ" Then
+                        If str2 = "ﾟ" Then
                             LastStatusText += "..//.+"
                             i += 1
                         End If
@@ -441,7 +441,7 @@ Partial Module ModuleTon2Coder
                     If ch = "ﾌ" Then
                         str2 = Mid(str, i + 1, 1)
                         LastStatusText += "//..+"
-                        If str2 = "ﾞ" Then
+                        If str2 = "ﾟ" Then
                             LastStatusText += "..//.+"
                             i += 1
                         End If
@@ -452,7 +452,7 @@ Partial Module ModuleTon2Coder
                     If ch = "ﾍ" Then
                         str2 = Mid(str, i + 1, 1)
                         LastStatusText += ".+"
-                        If str2 = "ﾞ" Then
+                        If str2 = "ﾟ" Then
                             LastStatusText += "..//.+"
                             i += 1
                         End If
@@ -463,13 +463,17 @@ Partial Module ModuleTon2Coder
                     If ch = "ﾎ" Then
                         str2 = Mid(str, i + 1, 1)
                         LastStatusText += "/..+"
-                        If str2 = "ﾞ" Then
+                        If str2 = "ﾟ" Then
                             LastStatusText += "..//.+"
                             i += 1
                         End If
                     Else
                         LastStatusText += "/..+..//.+"
                     End If
+                ' A half-width kana is followed by ﾟ for its semi-voiced mark, so "ﾊﾟ" gives the
+                ' same "/...+..//.+" as パ.
+                Case "ﾟ"
+                    LastStatusText += "..//.+"
                 ' A space, full-width or not, adds only " " with no "+", so it is the word gap
                 ' between characters.
                 Case " ", "　"
@@ -478,8 +482,8 @@ Partial Module ModuleTon2Coder
                     LastStatusText += "/..///+" '記号
                 Case "。"
                     LastStatusText += ".../.+" '記号
-                ' "[" opens a run. From here on, each pass of the loop removes the last character
-                ' of the output, including during this pass. That also drops the "+" after the
+                ' "[" opens a run. From here on, each pass of the loop but one for a character with
+                ' no Case removes the last character of the output, including during this pass. That also drops the "+" after the
                 ' character just before "[", so that character joins the run too.
                 Case "["
                     IsInitialized = True
@@ -492,10 +496,12 @@ Partial Module ModuleTon2Coder
                 Case "]"
                     IsInitialized = False
                     LastStatusText += "+"
+                ' A character with no Case adds nothing, so it skips the trim, which would remove a
+                ' character that an earlier input produced.
+                Case Else
+                    Continue For
             End Select
-            ' During a run, the trim runs after every input character, including spaces and
-            ' characters with no Case. Those add nothing, so the trim removes a character that an
-            ' earlier input produced.
+            ' During a run, the trim runs after every other input character, spaces included.
             If IsInitialized = True Then
                 Try
                     ichiji = Len(LastStatusText)

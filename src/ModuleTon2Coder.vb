@@ -289,6 +289,8 @@ Partial Module ModuleTon2Coder
                         Case "A1A"
                             frmMain.RadioButtonAutoA1A.Checked = True
                     End Select
+                Case OPTION_CODER_TONE
+                    IntCoderOptionToneFreq = arrStrLinesData(i)
                 Case OPTION_CODER_WITH_PTT
                     BlCoderOptionWithPtt = arrStrLinesData(i)
                     DialogCoderOption.CheckBoxAddPtt.Checked = BlCoderOptionWithPtt

@@ -8,6 +8,9 @@ Public Class CoderTests
         Assert.Equal("/.//./+./../.+", PlLetterToDotDash("()", True))
         Assert.Equal("/.+ /..././+", PlLetterToDotDash("N [BK]", False))
         Assert.Equal("./..+..+/.+", PlLetterToDotDash("ｶﾞﾀ", True))
+        ' Small kana take the code of their normal size, and ﾟ after a half-width kana is the semi-voiced mark.
+        Assert.Equal(".//+//+../+//.//+.//+/...+..//.+", PlLetterToDotDash("ャョゥｧｬﾊﾟ", True))
+        Assert.Equal(".//+//+../+//.//+.//+/...+..//.+", PlLetterToDotDashMakeTeiseifugou("ャョゥｧｬﾊﾟ", True))
         StrCoderOptionTeiseifugou = "[HH]"
         Assert.Equal(".+........+", PlLetterToDotDash("E訂", True))
         StrCoderOptionTeiseifugou = "[SOS]"
