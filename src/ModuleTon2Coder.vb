@@ -66,10 +66,9 @@ Partial Module ModuleTon2Coder
     Public Const SETTING_SELECTED_EG As Integer = 0
     Public Const SETTING_SELECTED_JP As Integer = 1
 
-    Private StatusText As String
-    Private LastStatusText As String
-    Private IsInitialized As Boolean
-    Private PendingMessage As String
+    Private StrDotDash As String
+    Private StrTeiseifugouDotDash As String
+    Private BlInBracket As Boolean
 
 
 
