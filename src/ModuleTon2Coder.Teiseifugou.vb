@@ -6,18 +6,18 @@ Partial Module ModuleTon2Coder
     ''' letters map to the same codes as the kana that share their Case.
     ''' </summary>
     Public Function PlLetterToDotDashMakeTeiseifugou(ByVal str As String, ByVal blWabun As Boolean) As String
-        Dim num, i As Integer
-        Dim ch, str2 As String
-        Dim ichiji As Integer
+        Dim intLength, i As Integer
+        Dim ch, strNext As String
+        Dim intOutLength As Integer
 
         ' StrTeiseifugouDotDash and BlInBracket are module state, so both are cleared for each call,
         ' and a run opened by "[" in an earlier call and never closed does not stay open for this one.
         StrTeiseifugouDotDash = ""
         BlInBracket = False
-        num = Len(str)
+        intLength = Len(str)
         ' Mid is 1-based, so i runs from 1 to Len(str). An empty str skips the loop and returns
         ' "".
-        For i = 1 To num
+        For i = 1 To intLength
             ch = Mid(str, i, 1)
             Select Case ch
                 ' Full-width and half-width letters, upper and lower case, and small kana share
@@ -191,9 +191,9 @@ Partial Module ModuleTon2Coder
                     If ch = "ｶ" Then
                         ' Mid returns "" when i + 1 is past the end of str, so a half-width kana
                         ' at the end of str is encoded without its dakuten and does not fail.
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "./..+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             ' Moving i forward inside the For loop skips the ﾞ, so it is not also
                             ' encoded by the "I" case. "ｶﾞ" uses two input characters and gives
@@ -205,9 +205,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぎ", "ギ", "ｷ"
                     If ch = "ｷ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "/./..+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -216,9 +216,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぐ", "グ", "ｸ"
                     If ch = "ｸ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += ".../+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -227,9 +227,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "げ", "ゲ"
                     If ch = "ｹ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "/.//+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -238,9 +238,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ご", "ゴ", "ｺ"
                     If ch = "ｺ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "////+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -249,9 +249,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ざ", "ザ", "ｻ"
                     If ch = "ｻ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "/././+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -260,9 +260,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "じ", "ジ", "ｼ"
                     If ch = "ｼ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "//./.+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -271,9 +271,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ず", "ズ", "ｽ"
                     If ch = "ｽ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "///./+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -282,9 +282,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぜ", "ゼ", "ｾ"
                     If ch = "ｾ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += ".///.+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -293,9 +293,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぞ", "ゾ", "ｿ"
                     If ch = "ｿ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "///.+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -304,9 +304,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "だ", "ダ", "ﾀ"
                     If ch = "ﾀ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "/.+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -315,9 +315,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぢ", "ヂ", "ﾁ"
                     If ch = "ﾁ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "../.+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -327,9 +327,9 @@ Partial Module ModuleTon2Coder
                 ' A half-width small ｯ is treated like ﾂ and can also take a following ﾞ.
                 Case "づ", "ヅ", "ﾂ", "ｯ"
                     If ch = "ﾂ" Or ch = "ｯ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += ".//.+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -338,9 +338,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "で", "デ", "ﾃ"
                     If ch = "ﾃ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "././/+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -349,9 +349,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ど", "ド", "ﾄ"
                     If ch = "ﾄ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "../..+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -360,9 +360,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ば", "バ"
                     If ch = "ﾊ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "/...+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -371,9 +371,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "び", "ビ", "ﾋ"
                     If ch = "ﾋ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "//../+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -382,9 +382,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぶ", "ブ", "ﾌ"
                     If ch = "ﾌ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "//..+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -393,9 +393,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "べ", "ベ", "ﾍ"
                     If ch = "ﾍ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += ".+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -404,9 +404,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぼ", "ボ"
                     If ch = "ﾎ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "/..+"
-                        If str2 = "ﾞ" Then
+                        If strNext = "ﾞ" Then
                             StrTeiseifugouDotDash += "..+"
                             i += 1
                         End If
@@ -417,9 +417,9 @@ Partial Module ModuleTon2Coder
                 ' example, ぱ gives "/...+..//.+".
                 Case "ぱ", "パ"
                     If ch = "ﾊ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "/...+"
-                        If str2 = "ﾟ" Then
+                        If strNext = "ﾟ" Then
                             StrTeiseifugouDotDash += "..//.+"
                             i += 1
                         End If
@@ -428,9 +428,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぴ", "ピ"
                     If ch = "ﾋ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "//../+"
-                        If str2 = "ﾟ" Then
+                        If strNext = "ﾟ" Then
                             StrTeiseifugouDotDash += "..//.+"
                             i += 1
                         End If
@@ -439,9 +439,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぷ", "プ"
                     If ch = "ﾌ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "//..+"
-                        If str2 = "ﾟ" Then
+                        If strNext = "ﾟ" Then
                             StrTeiseifugouDotDash += "..//.+"
                             i += 1
                         End If
@@ -450,9 +450,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぺ", "ペ"
                     If ch = "ﾍ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += ".+"
-                        If str2 = "ﾟ" Then
+                        If strNext = "ﾟ" Then
                             StrTeiseifugouDotDash += "..//.+"
                             i += 1
                         End If
@@ -461,9 +461,9 @@ Partial Module ModuleTon2Coder
                     End If
                 Case "ぽ", "ポ"
                     If ch = "ﾎ" Then
-                        str2 = Mid(str, i + 1, 1)
+                        strNext = Mid(str, i + 1, 1)
                         StrTeiseifugouDotDash += "/..+"
-                        If str2 = "ﾟ" Then
+                        If strNext = "ﾟ" Then
                             StrTeiseifugouDotDash += "..//.+"
                             i += 1
                         End If
@@ -482,9 +482,9 @@ Partial Module ModuleTon2Coder
                     StrTeiseifugouDotDash += "/..///+" '記号
                 Case "。"
                     StrTeiseifugouDotDash += ".../.+" '記号
-                ' "[" opens a run. From here on, each pass of the loop but one for a character with
-                ' no Case removes the last character of the output, including during this pass. That also drops the "+" after the
-                ' character just before "[", so that character joins the run too.
+                ' "[" opens a run. From here on, each pass of the loop, except one for a character with
+                ' no Case, removes the last character of the output, this pass included. That also
+                ' drops the "+" after the character just before "[", so that character joins the run.
                 Case "["
                     BlInBracket = True
                 Case "る", "ル", "ﾙ"
@@ -504,10 +504,10 @@ Partial Module ModuleTon2Coder
             ' During a run, the trim runs after every other input character, spaces included.
             If BlInBracket = True Then
                 Try
-                    ichiji = Len(StrTeiseifugouDotDash)
+                    intOutLength = Len(StrTeiseifugouDotDash)
                     ' The length check keeps Left from being called with -1 when the output is
                     ' still empty, for example when str starts with "[".
-                    If ichiji >= 1 Then StrTeiseifugouDotDash = Left(StrTeiseifugouDotDash, ichiji - 1) 'ラストの余分な高なしを削除
+                    If intOutLength >= 1 Then StrTeiseifugouDotDash = Left(StrTeiseifugouDotDash, intOutLength - 1) 'ラストの余分な高なしを削除
                 Catch ex As Exception
                 End Try
             End If
