@@ -77,7 +77,7 @@ Partial Module ModuleTon2Coder
     Public Sub PlSaveCoderOptions()
         Dim i As Integer
         ' Index 0 is not used; entries 1 to OPTIONS_CODER_MAX hold one "KEY=value" line each.
-        Dim arrStrLines(21) As String
+        Dim arrStrLines(OPTIONS_CODER_MAX) As String
 
         ' port selected for A1A 自動 A1A 機能を使用するのポート
         StrCoderOptionA1aPort = DialogCoderOption.ComboBoxA1aCom.SelectedItem
@@ -218,8 +218,8 @@ Partial Module ModuleTon2Coder
         End Try
         ReDim arrStrLinesData(OPTIONS_CODER_MAX)
         i = 1
-        For Each Strtext In arrStrLines
-            arrStrLinesData(i) = Strtext
+        For Each strLine In arrStrLines
+            arrStrLinesData(i) = strLine
             ' Only the first "=" is split on, so a preset text containing "=" keeps it. A line
             ' with no "=" gives 0 here, and Mid from 1 keeps the whole line as the value.
             intLenPos = InStr(arrStrLinesData(i), "=")
@@ -331,14 +331,14 @@ Partial Module ModuleTon2Coder
         Dim sngDot As Single
         Dim sngLength As Single
         Dim intLength As Integer
-        Dim ConvRet As Integer
+        Dim intSpeed As Integer
 
-        ' A non-numeric or zero speed leaves ConvRet at 0. 1000/0 is then infinite and cannot fit
+        ' A non-numeric or zero speed leaves intSpeed at 0. 1000/0 is then infinite and cannot fit
         ' an Integer, so with Resume Next the function returns 0.
         On Error Resume Next
 
-        ConvRet = CInt(strSpeed)
-        sngDot = ConvRet / 5#
+        intSpeed = CInt(strSpeed)
+        sngDot = intSpeed / 5#
         sngLength = sngDot * 50
         sngLength = sngLength / 60
         ' The Single result is rounded to the nearest Integer on assignment.
